@@ -268,7 +268,7 @@ Partial Class frmDDNS
         Me.cmdConnect.Location = New System.Drawing.Point(80, 112)
         Me.cmdConnect.Name = "cmdConnect"
         Me.cmdConnect.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cmdConnect.Size = New System.Drawing.Size(81, 17)
+        Me.cmdConnect.Size = New System.Drawing.Size(81, 20)
         Me.cmdConnect.TabIndex = 13
         Me.cmdConnect.Text = "Connect"
         Me.cmdConnect.UseVisualStyleBackColor = False
@@ -296,7 +296,7 @@ Partial Class frmDDNS
         Me.cmdSave.Location = New System.Drawing.Point(192, 112)
         Me.cmdSave.Name = "cmdSave"
         Me.cmdSave.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cmdSave.Size = New System.Drawing.Size(49, 17)
+        Me.cmdSave.Size = New System.Drawing.Size(49, 20)
         Me.cmdSave.TabIndex = 7
         Me.cmdSave.Text = "Save"
         Me.cmdSave.UseVisualStyleBackColor = False

@@ -72,7 +72,7 @@ Friend Class frmDDNS
 
             If Not booTryConnect Then
                 Winsock1.Close()
-                Winsock1.RemoteHost = strDefaultIP
+                Winsock1.RemoteHost = If(Trim(txtGatewayIP.Text) = "", strDefaultIP, Trim(txtGatewayIP.Text))
                 Winsock1.RemotePort = CInt(Val((strDefaultPort)))
                 Winsock1.Protocol = MSWinsockLib.ProtocolConstants.sckTCPProtocol
                 booTryConnect = True
@@ -478,9 +478,9 @@ Friend Class frmDDNS
     End Function
 
     Private Function changeOnlineIcon(ByRef intStatus As Integer)
-        Dim iconDisabled As String = My.Application.Info.DirectoryPath & "\icons\icon_disabled.gif"
-        Dim iconOffline As String = My.Application.Info.DirectoryPath & "\icons\icon_offline.gif"
-        Dim iconOnline As String = My.Application.Info.DirectoryPath & "\icons\icon_online.gif"
+        Dim iconDisabled As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_disabled.gif")
+        Dim iconOffline As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_offline.gif")
+        Dim iconOnline As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_online.gif")
 
         Select Case intStatus
             ' case 0 = service disabled 

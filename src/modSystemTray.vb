@@ -6,6 +6,7 @@ Module modSystemTray
     Public Const NIF_ICON = &H2
     Public Const NIF_MESSAGE = &H1
     Public Const NIF_TIP = &H4
+    Public Const NIF_DOALL = NIF_MESSAGE Or NIF_ICON Or NIF_TIP
     ''' <summary>
     ''' These arrive as lParam of uCallbackMessage when NIF_MESSAGE is set.
     ''' </summary>
