@@ -109,7 +109,6 @@ Partial Class frmDDNS
         '
         'mnupopup
         '
-        Me.mnupopup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._submnuProperty_0, Me._submnuProperty_1, Me._submnuProperty_3})
         Me.mnupopup.Name = "mnupopup"
         Me.mnupopup.Size = New System.Drawing.Size(88, 20)
         Me.mnupopup.Text = "Menu Popup"

@@ -297,6 +297,7 @@ Friend Class frmDDNS
         Dim Index As Short = Me.submnuProperty.GetIndex(eventSender)
         Select Case Index
             Case 0
+                Me.WindowState = FormWindowState.Normal
                 Me.Show()
                 Me.Width = oldWidth
                 Me.Height = oldHeight

@@ -12,7 +12,7 @@ Module FormHelpers
         Dim form As New frmDDNS()
         form.Show()
         ' lets the window manager finish minimizing it
-        Dim settled As Date = Now.AddSeconds(0.5)
+        Dim settled As Date = Now.AddSeconds(1.5)
         WaitFor(Function() Now > settled)
         Return form
     End Function

@@ -11,6 +11,8 @@ Public Class FrmDDNSTests
     <Fact>
     Public Sub PropertyShowsWindowAndCloseHidesItAgain()
         Using form As frmDDNS = StartForm()
+            ' the item stands on the tray's menu
+            Assert.Same(form.ContextMenuStrip1, form._submnuProperty_0.GetCurrentParent())
             form._submnuProperty_0.PerformClick()
             Assert.True(form.Visible)
             Assert.Equal(FormWindowState.Normal, form.WindowState)
