@@ -39,11 +39,11 @@ Namespace AxMSWinsockLib
         Inherits Control
         Implements ISupportInitialize
 
-        Public Const sckClosed As Short = 0
-        Public Const sckConnecting As Short = 6
-        Public Const sckConnected As Short = 7
-        Public Const sckClosing As Short = 8
-        Public Const sckError As Short = 9
+        Private Const sckClosed As Short = 0
+        Private Const sckConnecting As Short = 6
+        Private Const sckConnected As Short = 7
+        Private Const sckClosing As Short = 8
+        Private Const sckError As Short = 9
 
         Private m_Socket As Socket
         Private m_Context As SynchronizationContext
