@@ -153,6 +153,8 @@ Friend Class frmDDNS
             txtGatewayIP.Text = Trim(strDest)
             txtUsername.Text = Trim(username)
             txtPassword.Text = Trim(Password)
+            ' saved encrypted for this user; a password saved as plain text stays as read
+            txtPassword.Text = System.Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(Trim(Password)), Nothing, DataProtectionScope.CurrentUser))
 
             If Trim(chkDisableService_Renamed) = "1" Or Trim(chkDisableService_Renamed) = "Checked" Then
                 chkDisableService.CheckState = CheckState.Checked
@@ -200,7 +202,7 @@ Friend Class frmDDNS
 
             fs.WriteLine(txtGatewayIP.Text.Trim())
             fs.WriteLine(txtUsername.Text.Trim())
-            fs.WriteLine(txtPassword.Text.Trim())
+            fs.WriteLine(Convert.ToBase64String(ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(txtPassword.Text.Trim()), Nothing, DataProtectionScope.CurrentUser)))
             fs.WriteLine(chkDisableService.CheckState.ToString.Trim())
 
 
@@ -226,9 +228,9 @@ Friend Class frmDDNS
         booCommSuccess = False
         booTryConnect = False
 
-        iconData.cbSize = Len(iconData)
-        iconData.hIcon = Me.Icon.Handle.ToInt32
-        iconData.hwnd = Me.Handle.ToInt32
+        iconData.cbSize = System.Runtime.InteropServices.Marshal.SizeOf(iconData)
+        iconData.hIcon = Me.Icon.Handle
+        iconData.hwnd = Me.Handle
         iconData.szTip = "DDNS Connect" & vbNullChar
         iconData.uCallbackMessage = WM_MOUSEMOVE
         iconData.uFlags = NIF_DOALL
@@ -402,7 +404,7 @@ Friend Class frmDDNS
                 intEndPos = InStr(intStartPos, chunk, ChrW(10))
 
                 If intEndPos > 0 Then
-                    gstrAspSession = Mid(chunk, intStartPos, intEndPos - intStartPos - 1)
+                    gstrAspSession = Trim(Split(Mid(chunk, intStartPos + 11, intEndPos - intStartPos - 12), ";")(0))
                 End If
             End If
 
@@ -482,6 +484,7 @@ Friend Class frmDDNS
         Dim iconDisabled As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_disabled.gif")
         Dim iconOffline As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_offline.gif")
         Dim iconOnline As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "icons", "icon_online.gif")
+        Dim oldImage As Image = imgStatus.Image
 
         Select Case intStatus
             ' case 0 = service disabled 
@@ -497,6 +500,7 @@ Friend Class frmDDNS
                 'update status to offline
                 imgStatus.Image = Image.FromFile(iconOffline)
         End Select
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
 
     End Function
@@ -586,7 +590,7 @@ Friend Class frmDDNS
         sendString = sendString & "Connection: Keep-Alive" & ChrW(13) & ChrW(10)
         ' Add the content length of the data
         sendString = sendString & "Content-Length: " & Len(strData) & ChrW(13) & ChrW(10)
-        sendString = sendString & "Cookie: verify=test; " & gstrAspSession & Len(strData) & ChrW(13) & ChrW(10)
+        sendString = sendString & "Cookie: verify=test; " & gstrAspSession & ChrW(13) & ChrW(10)
         ' Send the HTTP POST command and the parameters
         sendString = sendString & ChrW(13) & ChrW(10) & strData & ChrW(13) & ChrW(10)
 

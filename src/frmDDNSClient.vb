@@ -14,7 +14,7 @@ Public Class frmDDNSClient
     Dim wrGETURL As WebRequest
     Dim requestStream As Stream
 
-    wrGETURL = WebRequest.Create("www.bravevik.com")
+    wrGETURL = WebRequest.Create("http://www.bravevik.com")
     wrGETURL.Method = "POST"
 
 
@@ -45,7 +45,7 @@ Public Class frmDDNSClient
       SWfile = objFile.CreateText()
 
       SWfile.WriteLine(txtUsername.Text.Trim)
-      SWfile.WriteLine(txtPassword.Text.Trim)
+      SWfile.WriteLine(Convert.ToBase64String(ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(txtPassword.Text.Trim), Nothing, DataProtectionScope.CurrentUser)))
       SWfile.Close()
 
       MessageBox.Show("Save Successfully")

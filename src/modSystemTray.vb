@@ -24,11 +24,11 @@ Module modSystemTray
     ''' </summary>
     Public Structure NOTIFYICONDATA
         Dim cbSize As Integer
-        Dim hwnd As Integer
+        Dim hwnd As IntPtr
         Dim uID As Integer
         Dim uFlags As Integer
         Dim uCallbackMessage As Integer
-        Dim hIcon As Integer
+        Dim hIcon As IntPtr
         ''' <summary>
         ''' Marshaled inline as a fixed 64-character buffer, so longer tip text is truncated.
         ''' </summary>

@@ -32,10 +32,14 @@ Module FormHelpers
         Dim pending As Threading.Tasks.Task(Of TcpClient) = listener.AcceptTcpClientAsync()
         WaitFor(Function() pending.IsCompleted)
         client = pending.Result
-        Dim c As TcpClient = client
-        WaitFor(Function() c.Available > 0)
-        Dim data(c.Available - 1) As Byte
-        c.GetStream().Read(data, 0, data.Length)
+        Return Receive(client)
+    End Function
+
+    ''' <summary>Waits for the form's next request on the connection and returns it.</summary>
+    Public Function Receive(ByVal client As TcpClient) As String
+        WaitFor(Function() client.Available > 0)
+        Dim data(client.Available - 1) As Byte
+        client.GetStream().Read(data, 0, data.Length)
         Return Text.Encoding.ASCII.GetString(data)
     End Function
 

@@ -50,7 +50,9 @@ Public Class FrmDDNSTests
             ClickButton(form.cmdSave)
             closer.Dispose()
         End Using
-        Assert.Equal({"127.0.0.1", "bob", "pw 2", "Checked"}, File.ReadAllLines(ConfigFile))
+        Dim saved As String() = File.ReadAllLines(ConfigFile)
+        Assert.Equal({"127.0.0.1", "bob", "Checked"}, {saved(0), saved(1), saved(3)})
+        Assert.DoesNotContain("pw 2", saved(2))
         Using form As frmDDNS = StartForm()
             Assert.Equal("bob", form.txtUsername.Text)
             Assert.Equal("pw 2", form.txtPassword.Text)
@@ -99,6 +101,9 @@ Public Class FrmDDNSTests
                 Assert.Equal(errorText, form.lblError.Text)
                 Assert.Equal(tip, form.lblMessage.Text)
                 Assert.True(ShowsIcon(form, icon))
+                ' the next update sends the session back
+                form.Timer1.Interval = 100
+                Assert.Contains("Cookie: verify=test; ASPSESSIONID=abc" & vbCrLf, Receive(client))
                 client.Close()
             End Using
         Finally
