@@ -68,7 +68,7 @@ Friend Class frmDDNS
         If booServiceDisable = True Then
             lblMessage.Text = "If you want to connect, please uncheck ""Disable Service"""
         End If
-        If Winsock1.CtlState <> 7 And booConnected = False And booServiceDisable = False Then
+        If Winsock1.CtlState <> MSWinsockLib.StateConstants.sckConnected And booConnected = False And booServiceDisable = False Then
 
             If Not booTryConnect Then
                 Winsock1.Close()
@@ -316,7 +316,7 @@ Friend Class frmDDNS
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Static lngCount As Short
 
-        If Winsock1.CtlState <> 7 Then 'Check for connected
+        If Winsock1.CtlState <> MSWinsockLib.StateConstants.sckConnected Then 'Check for connected
 
             If booTryConnect Then
                 lngCount = lngCount + 1
@@ -331,7 +331,7 @@ Friend Class frmDDNS
 
         End If
 
-        If Winsock1.CtlState = 7 Then
+        If Winsock1.CtlState = MSWinsockLib.StateConstants.sckConnected Then
             If Not booCommSuccess Then
                 sendData()
             End If
@@ -343,7 +343,7 @@ Friend Class frmDDNS
         ' --------------------------------------------------
         ' Info: The Winsock control connected to a remote host.
         ' --------------------------------------------------
-        If Winsock1.CtlState = 7 Then
+        If Winsock1.CtlState = MSWinsockLib.StateConstants.sckConnected Then
             lblStatus.Text = "Connected to " & Winsock1.RemoteHost
             cmdConnect.Text = "Disconnect"
             booConnected = True
@@ -512,7 +512,7 @@ Friend Class frmDDNS
         Dim booResponse As Boolean
         booResponse = False
 
-        If Winsock1.CtlState = 7 Then
+        If Winsock1.CtlState = MSWinsockLib.StateConstants.sckConnected Then
             booResponse = True
         End If
 

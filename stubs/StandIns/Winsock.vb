@@ -4,11 +4,20 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 Imports System.Threading
+Imports MSWinsockLib
 
 Namespace MSWinsockLib
 
     Public Enum ProtocolConstants
         sckTCPProtocol = 0
+    End Enum
+
+    Public Enum StateConstants
+        sckClosed = 0
+        sckConnecting = 6
+        sckConnected = 7
+        sckClosing = 8
+        sckError = 9
     End Enum
 
 End Namespace
@@ -39,12 +48,6 @@ Namespace AxMSWinsockLib
         Inherits Control
         Implements ISupportInitialize
 
-        Private Const sckClosed As Short = 0
-        Private Const sckConnecting As Short = 6
-        Private Const sckConnected As Short = 7
-        Private Const sckClosing As Short = 8
-        Private Const sckError As Short = 9
-
         Private m_Socket As Socket
         Private m_Context As SynchronizationContext
         Private ReadOnly m_Received As New StringBuilder()
@@ -54,7 +57,7 @@ Namespace AxMSWinsockLib
         Public Property RemoteHost As String = ""
         Public Property RemotePort As Integer
         Public Property Protocol As MSWinsockLib.ProtocolConstants
-        Public ReadOnly Property CtlState As Short = sckClosed
+        Public ReadOnly Property CtlState As Short = StateConstants.sckClosed
 
         Public Event ConnectEvent As EventHandler
         Public Event DataArrival(ByVal sender As Object, ByVal e As DMSWinsockControlEvents_DataArrivalEvent)
@@ -75,7 +78,7 @@ Namespace AxMSWinsockLib
             m_Context = If(SynchronizationContext.Current, New WindowsFormsSynchronizationContext())
             Dim s As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
             m_Socket = s
-            _CtlState = sckConnecting
+            _CtlState = StateConstants.sckConnecting
             Try
                 s.BeginConnect(RemoteHost, RemotePort, Sub(ar) Connected(s, ar), Nothing)
             Catch ex As Exception
@@ -86,7 +89,7 @@ Namespace AxMSWinsockLib
         Public Sub Close()
             Dim s As Socket = m_Socket
             m_Socket = Nothing
-            _CtlState = sckClosed
+            _CtlState = StateConstants.sckClosed
             SyncLock m_Received
                 m_Received.Clear()
             End SyncLock
@@ -113,7 +116,7 @@ Namespace AxMSWinsockLib
                 Return
             End Try
             Raise(s, Sub()
-                         _CtlState = sckConnected
+                         _CtlState = StateConstants.sckConnected
                          RaiseEvent ConnectEvent(Me, EventArgs.Empty)
                      End Sub)
             Receive(s)
@@ -136,7 +139,7 @@ Namespace AxMSWinsockLib
                 Return
             End Try
             If count = 0 Then
-                Raise(s, Sub() _CtlState = sckClosing)
+                Raise(s, Sub() _CtlState = StateConstants.sckClosing)
                 Return
             End If
             SyncLock m_Received
@@ -151,7 +154,7 @@ Namespace AxMSWinsockLib
 
         Private Sub Failed(ByVal s As Socket, ByVal ex As Exception)
             Raise(s, Sub()
-                         _CtlState = sckError
+                         _CtlState = StateConstants.sckError
                          RaiseEvent [Error](Me, New DMSWinsockControlEvents_ErrorEvent(ex.Message))
                      End Sub)
         End Sub
