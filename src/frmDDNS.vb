@@ -249,16 +249,11 @@ Friend Class frmDDNS
     ' System Tray Icon Related Event
     ' --------------------------------------------------
     Private Sub frmDDNS_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
-
         'Application as container for System Tray Icon (not ready)
-        Select Case X
-            Case 515
+        Select Case eventArgs.X
+            Case WM_LBUTTONDBLCLK
                 Call submnuProperty_Click(submnuProperty.Item(0), New System.EventArgs())
-            Case 516
+            Case WM_RBUTTONDOWN
                 Me.mnupopup.ShowDropDown()
         End Select
     End Sub
