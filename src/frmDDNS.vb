@@ -396,7 +396,7 @@ Friend Class frmDDNS
             intStartPos = InStr(LCase(chunk), "set-cookie")
 
             If intStartPos > 0 Then
-                intEndPos = InStr(intStartPos, chunk, ChrW(10))
+                intEndPos = InStr(intStartPos, chunk, vbLf)
 
                 If intEndPos > 0 Then
                     gstrAspSession = Trim(Split(Mid(chunk, intStartPos + 11, intEndPos - intStartPos - 12), ";")(0))
@@ -575,19 +575,19 @@ Friend Class frmDDNS
 
         strConnectPage = "/DDNS/asp/index.asp"
 
-        sendString = "POST " & strConnectPage & " HTTP/1.1" & ChrW(13) & ChrW(10)
-        sendString = sendString & "Accept: image/gif, image/x-xbitmap, image/jpeg, image/pjpeg, application/vnd.ms-excel, application/vnd.ms-powerpoint, application/msword, */*" & ChrW(13) & ChrW(10)
-        sendString = sendString & "Referer: " & strMyLocalIp & ChrW(13) & ChrW(10)
-        sendString = sendString & "Accept-Language: en-us" & ChrW(13) & ChrW(10)
-        sendString = sendString & "Content-Type: application/x-www-form-urlencoded" & ChrW(13) & ChrW(10)
-        sendString = sendString & "User-Agent: Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.1; Q312461; .NET CLR 1.0.3705)" & ChrW(13) & ChrW(10)
-        sendString = sendString & "Host: " & Winsock1.RemoteHost & ChrW(13) & ChrW(10)
-        sendString = sendString & "Connection: Keep-Alive" & ChrW(13) & ChrW(10)
+        sendString = "POST " & strConnectPage & " HTTP/1.1" & vbCrLf
+        sendString = sendString & "Accept: image/gif, image/x-xbitmap, image/jpeg, image/pjpeg, application/vnd.ms-excel, application/vnd.ms-powerpoint, application/msword, */*" & vbCrLf
+        sendString = sendString & "Referer: " & strMyLocalIp & vbCrLf
+        sendString = sendString & "Accept-Language: en-us" & vbCrLf
+        sendString = sendString & "Content-Type: application/x-www-form-urlencoded" & vbCrLf
+        sendString = sendString & "User-Agent: Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.1; Q312461; .NET CLR 1.0.3705)" & vbCrLf
+        sendString = sendString & "Host: " & Winsock1.RemoteHost & vbCrLf
+        sendString = sendString & "Connection: Keep-Alive" & vbCrLf
         ' Add the content length of the data
-        sendString = sendString & "Content-Length: " & Len(strData) & ChrW(13) & ChrW(10)
-        sendString = sendString & "Cookie: verify=test; " & gstrAspSession & ChrW(13) & ChrW(10)
+        sendString = sendString & "Content-Length: " & Len(strData) & vbCrLf
+        sendString = sendString & "Cookie: verify=test; " & gstrAspSession & vbCrLf
         ' Send the HTTP POST command and the parameters
-        sendString = sendString & ChrW(13) & ChrW(10) & strData & ChrW(13) & ChrW(10)
+        sendString = sendString & vbCrLf & strData & vbCrLf
 
         Winsock1.SendData(sendString)
 
