@@ -259,14 +259,10 @@ Friend Class frmDDNS
     End Sub
 
     Private Sub frmDDNS_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-        If Me.WindowState <> FormWindowState.Minimized And Me.booCanClose = False And UnloadMode = CloseReason.UserClosing Then
+        If Me.WindowState <> FormWindowState.Minimized And Me.booCanClose = False And eventArgs.CloseReason = CloseReason.UserClosing Then
             Me.WindowState = FormWindowState.Minimized
-            Cancel = Not Me.booCanClose
+            eventArgs.Cancel = Not Me.booCanClose
         End If
-
-        eventArgs.Cancel = Cancel
 
     End Sub
 
