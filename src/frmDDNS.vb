@@ -121,7 +121,7 @@ Friend Class frmDDNS
         Dim strDest As String
         Dim username As String
         Dim Password As String
-        Dim chkDisableService_Renamed As String
+        Dim strDisableService As String
 
         strAppDir = mdirPath
         strConfigDir = strAppDir + "\RalverelDDNS"
@@ -144,7 +144,7 @@ Friend Class frmDDNS
         strDest = LineInput(intFileData)
         username = LineInput(intFileData)
         Password = LineInput(intFileData)
-        chkDisableService_Renamed = LineInput(intFileData)
+        strDisableService = LineInput(intFileData)
 
 
         If Err.Number <> 0 Then
@@ -156,7 +156,7 @@ Friend Class frmDDNS
             ' saved encrypted for this user; a password saved as plain text stays as read
             txtPassword.Text = System.Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(Trim(Password)), Nothing, DataProtectionScope.CurrentUser))
 
-            If Trim(chkDisableService_Renamed) = "1" Or Trim(chkDisableService_Renamed) = "Checked" Then
+            If Trim(strDisableService) = "1" Or Trim(strDisableService) = "Checked" Then
                 chkDisableService.CheckState = CheckState.Checked
             Else
                 chkDisableService.CheckState = CheckState.Unchecked
@@ -305,16 +305,16 @@ Friend Class frmDDNS
     End Sub
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Static lngCount As Short
+        Static intTryCount As Short
 
         If Winsock1.CtlState <> MSWinsockLib.StateConstants.sckConnected Then 'Check for connected
 
             If booTryConnect Then
-                lngCount = lngCount + 1
+                intTryCount = intTryCount + 1
             End If
 
-            If lngCount >= 3 Then
-                lngCount = 0
+            If intTryCount >= 3 Then
+                intTryCount = 0
                 booTryConnect = False
             End If
 
